@@ -528,6 +528,10 @@ Public Class frmMain
         splash.ShowDialog()
     End Sub
 
+    Private Sub tsexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsexit.Click
+        Me.Close()
+    End Sub
+
     Private Sub tsbDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDelete.Click, CMTSdelete.Click
         ' Removes only the first selected item.
         If ListView2.Items.Count >= 1 And ListView2.SelectedItems.Count <> 0 Then
