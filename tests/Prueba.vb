@@ -18,6 +18,20 @@ Public MustInherit Class Prueba
         Vista.Show()
     End Sub
 
+    ''' <summary>
+    ''' El PSP de prueba: en Linux "E:\MUSIC" y "E:\PSP" son nombres de carpeta en la de trabajo,
+    ''' así que con ellas esta es la unidad E: con un PSP. Devuelve sus tres archivos.
+    ''' </summary>
+    Protected Function PSP() As String()
+        Directory.CreateDirectory("E:\PSP")
+        Directory.CreateDirectory("E:\MUSIC/Rock")
+        Dim archivos() As String = {"E:\MUSIC/uno.mp3", "E:\MUSIC/Rock/dos.mp3", "E:\MUSIC/tres.wav"}
+        For Each a As String In archivos
+            File.WriteAllText(a, "")
+        Next
+        Return archivos.Select(Function(a) Path.GetFullPath(a)).ToArray()
+    End Function
+
     Protected Function Ctl(ByVal nombre As String) As Object
         Return Ayudas.Ctl(Vista, nombre)
     End Function
