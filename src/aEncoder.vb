@@ -280,8 +280,9 @@ Public Class aEncoder
                 Case MsgBoxResult.No
                     MsgBox("FFmpeg es necesario para realizar las conversiones descargalo y vuelve a ejecutar el programa", vbCritical, "Manager 3")
                     frmMain.Visible = True
-                    Me.Close()
-                    Me.Dispose()
+                    ' FormClosing disposes the form, so a close inside Load would leave ShowDialog with a
+                    ' disposed form. The close waits until the dialog runs.
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End Select
         End If
     End Sub
@@ -409,6 +410,9 @@ Public Class aEncoder
             Exit Sub
         End If
         If TextBox1.Text.Length <> 0 Then
+            oDir = TextBox1.Text + "\"
+            AParametros = "-y -i " + Chr(34) + selitem.Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + oDir + Nombre_Archivo(selitem.Text) + ".mp3" + Chr(34)
+            busca = False
             BGW1.RunWorkerAsync()
         Else
             With SFD1

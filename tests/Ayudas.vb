@@ -48,9 +48,14 @@ Module Ayudas
 
     Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
         Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal And x.Visible)
-        If f Is Nothing Or respuestas.Count = 0 Then Return
+        If f Is Nothing Then Return
         Dim texto As Object = f.GetType().GetField("msgbox_text", Privado)?.GetValue(f)
         Mensajes.Add(If(texto, f.Text))
+        ' Un diálogo que la prueba no esperaba se cancela, para que falle en vez de quedarse colgada.
+        If respuestas.Count = 0 Then
+            f.DialogResult = DialogResult.Cancel
+            Return
+        End If
         Dim respuesta As Object = respuestas.Dequeue()
         If TypeOf respuesta Is Action(Of Form) Then
             CType(respuesta, Action(Of Form))(f)

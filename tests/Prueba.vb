@@ -11,6 +11,11 @@ Public MustInherit Class Prueba
     Protected ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Protected ReadOnly Vista As frmMain
 
+    Shared Sub New()
+        ' El ffmpeg.exe de stubs/ queda junto a las pruebas; Mono lo busca por PATH.
+        Environment.SetEnvironmentVariable("PATH", AppDomain.CurrentDomain.BaseDirectory + Path.PathSeparator + Environment.GetEnvironmentVariable("PATH"))
+    End Sub
+
     Sub New()
         Directory.CreateDirectory(Carpeta)
         Directory.SetCurrentDirectory(Carpeta)
@@ -32,8 +37,8 @@ Public MustInherit Class Prueba
         Return archivos.Select(Function(a) Path.GetFullPath(a)).ToArray()
     End Function
 
-    Protected Function Ctl(ByVal nombre As String) As Object
-        Return Ayudas.Ctl(Vista, nombre)
+    Protected Function Ctl(ByVal nombre As String, Optional ByVal forma As Form = Nothing) As Object
+        Return Ayudas.Ctl(If(forma, Vista), nombre)
     End Function
 
     ''' <summary>La cola del programa de archivos por convertir.</summary>
@@ -52,15 +57,44 @@ Public MustInherit Class Prueba
         Return nuevas.ToArray()
     End Function
 
-    Protected Function Textos(ByVal lista As String, Optional ByVal columna As Integer = 0) As String
-        Return String.Join(",", CType(Ctl(lista), ListView).Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(columna).Text))
+    Protected Function Textos(ByVal lista As String, Optional ByVal columna As Integer = 0, Optional ByVal forma As Form = Nothing) As String
+        Return String.Join(",", CType(Ctl(lista, forma), ListView).Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(columna).Text))
+    End Function
+
+    ''' <summary>
+    ''' El convertidor como lo crea el programa, con el ffmpeg.exe que aEncoder_Load busca junto al
+    ''' programa.
+    ''' </summary>
+    Protected Function Convertidor() As aEncoder
+        File.WriteAllText(Application.StartupPath + "\ffmpeg.exe", "")
+        Dim encoder As aEncoder = MyForms().aEncoder
+        encoder.Show()
+        Return encoder
+    End Function
+
+    Protected Function Ejecutar(ByVal programa As String, ByVal argumentos As String) As String
+        Dim proceso As Process = Process.Start(New ProcessStartInfo(programa, argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim salida As String = proceso.StandardOutput.ReadToEnd()
+        proceso.WaitForExit()
+        Return salida.Trim()
+    End Function
+
+    ''' <summary>Un WAV de dos segundos hecho por ffmpeg.</summary>
+    Protected Sub Wav(ByVal ruta As String)
+        Ejecutar("ffmpeg", "-v error -y -f lavfi -i sine=duration=2 """ + ruta + """")
+    End Sub
+
+    ''' <summary>Códec, frecuencia, canales y bitrate de un archivo, según ffprobe.</summary>
+    Protected Function Audio(ByVal ruta As String) As String
+        Return Ejecutar("ffprobe", "-v error -show_entries stream=codec_name,sample_rate,channels,bit_rate -of csv=p=0 """ + ruta + """")
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToArray()
             f.Dispose()
         Next
         Pendientes().Clear()
+        File.Delete(Application.StartupPath + "\ffmpeg.exe")
         Directory.SetCurrentDirectory(Path.GetTempPath())
         Directory.Delete(Carpeta, True)
     End Sub
