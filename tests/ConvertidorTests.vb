@@ -32,6 +32,7 @@ Public Class ConvertidorTests
         Responder("No", "OK")
         Ctl("ToolStripButton4").PerformClick()
         Assert.Equal("FFmpeg es necesario para realizar las conversiones descargalo y vuelve a ejecutar el programa", Mensajes(1))
+        Assert.Equal(2, Mensajes.Count)
         Assert.True(Vista.Visible)
         Assert.False(File.Exists(junto))
     End Sub
