@@ -113,8 +113,8 @@ Namespace Global.JCS.Components
                 e.Graphics.FillRectangle(b2, 1 + corte, 1, lleno - corte, alto)
             End Using
             e.Graphics.DrawRectangle(SystemPens.ControlDark, 0, 0, Me.ClientSize.Width - 1, Me.ClientSize.Height - 1)
-            ' ContentAlignment holds the column in its low bits of each group of four and the row in
-            ' the group itself: &H1, &H2, &H4 top; &H10, &H20, &H40 middle; &H100 to &H400 bottom.
+            ' ContentAlignment is &H1, &H2, &H4 (left, centre, right) for the top row, shifted four
+            ' bits for the middle row (&H10 to &H40) and eight for the bottom row (&H100 to &H400).
             Dim alinea As Integer = CInt(mTextAlign)
             Using formato As New StringFormat(), pincel As New SolidBrush(Me.ForeColor)
                 formato.Alignment = If((alinea And &H111) <> 0, StringAlignment.Near, If((alinea And &H222) <> 0, StringAlignment.Center, StringAlignment.Far))
