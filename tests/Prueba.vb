@@ -14,6 +14,9 @@ Public MustInherit Class Prueba
     Shared Sub New()
         ' El ffmpeg.exe de stubs/ queda junto a las pruebas; Mono lo busca por PATH.
         Environment.SetEnvironmentVariable("PATH", AppDomain.CurrentDomain.BaseDirectory + Path.PathSeparator + Environment.GetEnvironmentVariable("PATH"))
+        ' Los diálogos de archivo de Mono empiezan en el Escritorio; si falta, al pulsar Abrir o Guardar
+        ' muestran un aviso dentro del clic que el reloj de Responder no puede contestar.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
     End Sub
 
     Sub New()
