@@ -410,8 +410,7 @@ Public Class aEncoder
             Exit Sub
         End If
         If TextBox1.Text.Length <> 0 Then
-            oDir = TextBox1.Text + "\"
-            AParametros = "-y -i " + Chr(34) + selitem.Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + oDir + Nombre_Archivo(selitem.Text) + ".mp3" + Chr(34)
+            AParametros = "-y -i " + Chr(34) + selitem.Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + TextBox1.Text + "\" + Nombre_Archivo(selitem.Text) + ".mp3" + Chr(34)
             busca = False
             BGW1.RunWorkerAsync()
         Else
