@@ -18,15 +18,15 @@ Public Class aEncoder
         End If
     End Function
     ''' <summary>
-    ''' Returns the last path segment minus its final 4 characters, which fits a dot plus a 3 letter
-    ''' extension. "C:\m\song.wma" gives "song", but "a.flac" gives "a.".
+    ''' Returns the last path segment without its extension: "C:\m\song.wma" gives "song" and
+    ''' "a.flac" gives "a".
     ''' </summary>
     Private Function Nombre_Archivo(ByVal texto As String) As String
         Dim Lat2, lcar As String
         Dim Coleccion() As String
         Coleccion = Split(texto, "\")
         lcar = Len(Coleccion(UBound(Coleccion)))
-        Lat2 = Microsoft.VisualBasic.Left(Coleccion(UBound(Coleccion)), lcar - 4)
+        Lat2 = Microsoft.VisualBasic.Left(Coleccion(UBound(Coleccion)), lcar - Len(IO.Path.GetExtension(Coleccion(UBound(Coleccion)))))
         Return Lat2
     End Function
     ''' <summary>
@@ -48,47 +48,48 @@ Public Class aEncoder
         Dim Ext1, AFile As String
         Dim Lat2() As String
         Dim book As ListViewItem
-        Dim reader As New System.IO.StreamReader(Archivo, System.Text.Encoding.UTF8)
-        Dim sData As String = reader.ReadToEnd()
-        Dim Coleccion() As String
-        ' The playlist is cut at every double quote. Each piece that begins with "MS0" in any case
-        ' is taken as a path.
-        Coleccion = Split(sData, Chr(34))                                                                               ' Divide En MS0
-        For x As Integer = 0 To UBound(Coleccion)
-            Ext1 = UCase(Microsoft.VisualBasic.Left(Coleccion(x), 3)).Trim
-            If (Ext1 = "MS0") Then
-                Lat2 = Split(Coleccion(x), Chr(34))                                                                      ' divide el Restante
-                ' The "ms0:" prefix is replaced by the drive of the playlist file itself.
-                ' "D:\x.plm" with "ms0:/MUSIC/a.mp3" gives "D:\MUSIC\a.mp3".
-                AFile = Microsoft.VisualBasic.Left(Archivo, 2) + Quitar_disco(Lat2(0), True)                             ' Agrega La Unidad La letra Del Disco Duro Al Archivo
-                book = lvA.Items.Add(SeparadorEx(AFile.Trim), 0)
-                book.SubItems.AddRange(New String() {"Falta Convertir"})                          ' Agrega A La Listbox
-            End If
-        Next
-        reader.Close()
+        Using reader As New System.IO.StreamReader(Archivo, System.Text.Encoding.UTF8)
+            Dim sData As String = reader.ReadToEnd()
+            Dim Coleccion() As String
+            ' The playlist is cut at every double quote. Each piece that begins with "MS0" in any case
+            ' is taken as a path.
+            Coleccion = Split(sData, Chr(34))                                                                               ' Divide En MS0
+            For x As Integer = 0 To UBound(Coleccion)
+                Ext1 = UCase(Microsoft.VisualBasic.Left(Coleccion(x), 3)).Trim
+                If (Ext1 = "MS0") Then
+                    Lat2 = Split(Coleccion(x), Chr(34))                                                                      ' divide el Restante
+                    ' The "ms0:" prefix is replaced by the drive of the playlist file itself.
+                    ' "D:\x.plm" with "ms0:/MUSIC/a.mp3" gives "D:\MUSIC\a.mp3".
+                    AFile = Microsoft.VisualBasic.Left(Archivo, 2) + Quitar_disco(Lat2(0), True)                             ' Agrega La Unidad La letra Del Disco Duro Al Archivo
+                    book = lvA.Items.Add(SeparadorEx(AFile.Trim), 0)
+                    book.SubItems.AddRange(New String() {"Falta Convertir"})                          ' Agrega A La Listbox
+                End If
+            Next
+        End Using
     End Sub
     Dim searchResults As System.Collections.ObjectModel.ReadOnlyCollection(Of String)                            ' Colecta Todos Los Nombres De Las Carpetas Y Sub-Carpetas Con Archivos
     Private Sub findF(ByVal folder As String)
         Try
             searchResults = My.Computer.FileSystem.GetFiles(folder, FileIO.SearchOption.SearchAllSubDirectories, "*.*")
         Catch ex As Exception
+            searchResults = Nothing
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Play List M")
         End Try
     End Sub
     Private Sub ReadFix(ByVal Archivo As String)                                                                            ' Lee
         Dim book As ListViewItem
-        Dim reader As New System.IO.StreamReader(Archivo, System.Text.Encoding.Default)
-        Dim stext As String
-        While reader.Peek <> -1                                                                                   ' Aun Hay Archivo
-            stext = reader.ReadLine.Trim
-            ' StartsWith is case sensitive here, so only lines beginning with lowercase "ms0" are
-            ' loaded.
-            If stext.Length <> 0 And stext.StartsWith(LCase("ms0")) Then
-                book = lvA.Items.Add(Microsoft.VisualBasic.Left(Archivo, 2) + Quitar_disco(SeparadorEx(stext), True), 0)
-                book.SubItems.AddRange(New String() {"Falta Convertir"})                          ' Agrega A La Listbox
-            End If
-        End While
-        reader.Close()
+        Using reader As New System.IO.StreamReader(Archivo, System.Text.Encoding.Default)
+            Dim stext As String
+            While reader.Peek <> -1                                                                                   ' Aun Hay Archivo
+                stext = reader.ReadLine.Trim
+                ' StartsWith is case sensitive here, so only lines beginning with lowercase "ms0" are
+                ' loaded.
+                If stext.Length <> 0 And stext.StartsWith(LCase("ms0")) Then
+                    book = lvA.Items.Add(Microsoft.VisualBasic.Left(Archivo, 2) + Quitar_disco(SeparadorEx(stext), True), 0)
+                    book.SubItems.AddRange(New String() {"Falta Convertir"})                          ' Agrega A La Listbox
+                End If
+            End While
+        End Using
     End Sub
     Private Sub BorraLista(ByVal Archivo As String)
         ' Only a file ending in ".plf", in any case, is deleted. A failed delete is ignored.
@@ -136,9 +137,8 @@ Public Class aEncoder
         Return CInt(Total)
     End Function
     Private Sub AConversion()
-        ' AConversion runs on BGW1's worker thread and writes the labels and PB1 directly. Turning
-        ' the check off lets those writes run without raising InvalidOperationException.
-        Control.CheckForIllegalCrossThreadCalls = False
+        ' AConversion runs on BGW1's worker thread, so its writes to the labels and PB1 go through
+        ' Invoke and run on the form's thread.
         Dim Linea As String
         Dim Info As New ProcessStartInfo
         Dim Lector As System.IO.StreamReader
@@ -165,24 +165,31 @@ Public Class aEncoder
                 ' FFmpeg writes a header line such as "  Duration: 00:03:25.40, start...". Only a
                 ' line with exactly two leading spaces matches this test.
                 If UCase(Mid(Linea, 1, 10)) = "  DURATION" And Not Linea Is Nothing Then
-                    .lbltt.Text = TotalTA(Linea).ToString
-                    ' The bar works in hundredths of a second. A 205 second file gives MaxValue
-                    ' 20500 and turns colour at 70%, which is 14350.
-                    .PB1.MaxValue = TotalTA(Linea) * 100
-                    .PB1.Segment2StartThreshold = TotalTA(Linea) * 100 * 0.7
+                    .Invoke(New MethodInvoker(Sub()
+                                                  .lbltt.Text = TotalTA(Linea).ToString
+                                                  ' The bar works in hundredths of a second. A 205 second
+                                                  ' file gives MaxValue 20500 and turns colour at 70%,
+                                                  ' which is 14350.
+                                                  .PB1.MaxValue = TotalTA(Linea) * 100
+                                                  .PB1.Segment2StartThreshold = TotalTA(Linea) * 100 * 0.7
+                                              End Sub))
                 End If
                 ' A progress line such as "size=  1024kB time=00:01:02.50 bitrate=..." splits on
                 ' "=". The third piece, "00:01:02.50 bitrate", becomes 62.5 seconds, so the bar
                 ' value is 6250.
                 If UCase(Mid(Linea, 1, 5)) = "SIZE=" And Not Linea Is Nothing Then
                     Partes = Split(Linea, "=")
-                    .lblct.Text = CurrentTA(ATiempo(Partes(2)))
-                    .PB1.Value = CurrentTA(ATiempo(Partes(2))) * 100
+                    .Invoke(New MethodInvoker(Sub()
+                                                  .lblct.Text = CurrentTA(ATiempo(Partes(2)))
+                                                  .PB1.Value = CurrentTA(ATiempo(Partes(2))) * 100
+                                              End Sub))
                 End If
             Loop Until AFfmpeg.HasExited And (String.Compare(Linea, "") = 0 Or Linea Is Nothing)
-            .lblct.Text = "Esperando"
-            .lbltt.Text = "Esperando"
-            PB1.Value = 0
+            .Invoke(New MethodInvoker(Sub()
+                                          .lblct.Text = "Esperando"
+                                          .lbltt.Text = "Esperando"
+                                          PB1.Value = 0
+                                      End Sub))
         End With
     End Sub
     Dim mifolder As String
@@ -341,13 +348,13 @@ Public Class aEncoder
                 ProgressBar1.Value = 0
             End If
         ElseIf Not (busca) And Lote Then ' Carga El Siguente Y Datos Y Comienza Denuevo
-            ' current has already been increased, so it now points at the next item to convert.
-            ' For example, with 3 items, after the first run current is 1 and this builds the
-            ' arguments for item 1.
+            ' current has already been increased, so it now points at the next item to convert and
+            ' current - 1 at the one just finished. For example, with 3 items, after the first run
+            ' current is 1, item 0 is marked "Listo" and this builds the arguments for item 1.
             AParametros = "-y -i " + Chr(34) + lvA.Items(current).Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + oDir + Nombre_Archivo(lvA.Items(current).Text) + ".MP3" + Chr(34)
             Dim book As ListViewItem                                                                         ' Actualiza El Estado
-            book = lvA.Items(current)
-            book.SubItems.AddRange(New String() {"Listo"})
+            book = lvA.Items(current - 1)
+            If book.SubItems.Count > 1 Then book.SubItems(1).Text = "Listo" Else book.SubItems.Add("Listo")
             busca = False
             BGW1.RunWorkerAsync()
         End If
@@ -372,6 +379,7 @@ Public Class aEncoder
     ' __________________________________________________________________________________________
     Private Sub TSCAMP3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSCAMP3.Click
         Dim ter1 As String
+        If BGW1.IsBusy Then MsgBox("Se Esta Relizando Una Conversion, Espera Un Momento", vbExclamation, "Play List M 2.1") : Exit Sub
         Dim nb As New FolderBrowserDialog
         nb.Description = "Selecciona Una Carpeta Para Guardar Los Archivos"
         If lvA.Items.Count = 0 Then
@@ -394,6 +402,8 @@ Public Class aEncoder
         End If
         Lote = True
         busca = False
+        ' A batch counts from its first item, whatever single conversions counted before it.
+        current = 0
         ' Only the first item is started here. Each following item is started from
         ' RunWorkerCompleted.
         ter1 = "-y -i " + Chr(34) + lvA.Items(0).Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + oDir + Nombre_Archivo(lvA.Items(0).Text) + ".mp3" + Chr(34)
@@ -403,12 +413,16 @@ Public Class aEncoder
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Dim selitem As ListViewItem
+        If BGW1.IsBusy Then MsgBox("Se Esta Relizando Una Conversion, Espera Un Momento", vbExclamation, "Play List M 2.1") : Exit Sub
         If lvA.SelectedItems.Count > 0 Then
             selitem = lvA.SelectedItems(0)
         Else
             MsgBox("No Hay Nada Seleccionado", vbInformation)
             Exit Sub
         End If
+        ' A single conversion also advances current and ProgressBar1, so the bar is measured in items
+        ' here too.
+        ProgressBar1.Maximum = lvA.Items.Count
         If TextBox1.Text.Length <> 0 Then
             AParametros = "-y -i " + Chr(34) + selitem.Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + TextBox1.Text + "\" + Nombre_Archivo(selitem.Text) + ".mp3" + Chr(34)
             busca = False
@@ -426,6 +440,8 @@ Public Class aEncoder
         SFD1.Dispose()
     End Sub
     Private Sub tsmicarpeta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmicarpeta.Click
+        ' BGW1 runs one job at a time, and busca must not change while it runs.
+        If BGW1.IsBusy Then MsgBox("Se Esta Relizando Una Conversion, Espera Un Momento", vbExclamation, "Play List M 2.1") : Exit Sub
         Dim nb As New FolderBrowserDialog
         nb.Description = "Selecciona Una Carpeta Con Archivos De Audio. (wma,aac,ogg,wav,etc)"
         nb.RootFolder = System.Environment.SpecialFolder.Desktop

@@ -11,19 +11,19 @@ Public Class frmMain
     ''' a drive.
     ''' </summary>
     Private Sub From_M3U8(ByVal Archivo As String)
-        Dim SR As New System.IO.StreamReader(Archivo, System.Text.Encoding.UTF8)
-        While SR.Peek <> -1
-            Dim Linea_tmp As String = SR.ReadLine().Trim()
-            If Not (Linea_tmp.Length = 0) And Not Linea_tmp.StartsWith("#") Then
-                Dim item As ListViewItem
-                ' Takes the drive from the playlist's own path. "E:\x.m3u8" with "/MUSIC/a.mp3"
-                ' gives "E:\MUSIC\a.mp3".
-                item = Me.ListView2.Items.Add(SeparadorEx(Strings.Left(Archivo, 2) + Linea_tmp), 0)
-                item.SubItems.AddRange(New String() {Nombre_Archivo(item.Text)})
-                ListView2.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
-            End If
-        End While
-        SR.Close()
+        Using SR As New System.IO.StreamReader(Archivo, System.Text.Encoding.UTF8)
+            While SR.Peek <> -1
+                Dim Linea_tmp As String = SR.ReadLine().Trim()
+                If Not (Linea_tmp.Length = 0) And Not Linea_tmp.StartsWith("#") Then
+                    Dim item As ListViewItem
+                    ' Takes the drive from the playlist's own path. "E:\x.m3u8" with "/MUSIC/a.mp3"
+                    ' gives "E:\MUSIC\a.mp3".
+                    item = Me.ListView2.Items.Add(SeparadorEx(Strings.Left(Archivo, 2) + Linea_tmp), 0)
+                    item.SubItems.AddRange(New String() {Nombre_Archivo(item.Text)})
+                    ListView2.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
+                End If
+            End While
+        End Using
         ' The save commands are enabled only once the list has entries.
         If ListView2.Items.Count > 0 Then
             tsplmg.Enabled = True
@@ -37,28 +37,28 @@ Public Class frmMain
     ''' characters are "MS0" in any case. The rest of the script text is ignored.
     ''' </summary>
     Private Sub From_PLM(ByVal Archivo As String)
-        Dim SR As New System.IO.StreamReader(Archivo, System.Text.Encoding.UTF8)
-        Dim datos As String
-        datos = SR.ReadToEnd()
-        Dim extraer() As String = Split(datos, """")
-        Dim bandera As String
-        Dim arch As String
-        Dim item As ListViewItem
-        For i As Integer = 0 To UBound(extraer)
-            bandera = Microsoft.VisualBasic.UCase(Microsoft.VisualBasic.Strings.Left(extraer(i), 3)).Trim
-            If bandera = "MS0" Then
-                Dim item1() As String
-                ' The pieces have no quotes left in them, so item1(0) is the whole piece.
-                item1 = Microsoft.VisualBasic.Strings.Split(extraer(i), """")
-                ' Swaps "ms0:" for the drive of the playlist file. For "E:\list.plm",
-                ' "ms0:/MUSIC/a.mp3" becomes "E:\MUSIC\a.mp3".
-                arch = Microsoft.VisualBasic.Strings.Left(Archivo, 2) + Quitar_disco(item1(0), True)
-                item = Me.ListView2.Items.Add(SeparadorEx(arch.Trim()), 0)
-                item.SubItems.AddRange(New String() {Nombre_Archivo(item.Text)})
-                ListView2.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
-            End If
-        Next
-        SR.Close()
+        Using SR As New System.IO.StreamReader(Archivo, System.Text.Encoding.UTF8)
+            Dim datos As String
+            datos = SR.ReadToEnd()
+            Dim extraer() As String = Split(datos, """")
+            Dim bandera As String
+            Dim arch As String
+            Dim item As ListViewItem
+            For i As Integer = 0 To UBound(extraer)
+                bandera = Microsoft.VisualBasic.UCase(Microsoft.VisualBasic.Strings.Left(extraer(i), 3)).Trim
+                If bandera = "MS0" Then
+                    Dim item1() As String
+                    ' The pieces have no quotes left in them, so item1(0) is the whole piece.
+                    item1 = Microsoft.VisualBasic.Strings.Split(extraer(i), """")
+                    ' Swaps "ms0:" for the drive of the playlist file. For "E:\list.plm",
+                    ' "ms0:/MUSIC/a.mp3" becomes "E:\MUSIC\a.mp3".
+                    arch = Microsoft.VisualBasic.Strings.Left(Archivo, 2) + Quitar_disco(item1(0), True)
+                    item = Me.ListView2.Items.Add(SeparadorEx(arch.Trim()), 0)
+                    item.SubItems.AddRange(New String() {Nombre_Archivo(item.Text)})
+                    ListView2.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
+                End If
+            Next
+        End Using
         If ListView2.Items.Count > 0 Then
             tsplmg.Enabled = True
             tsm3u8g.Enabled = True
@@ -103,9 +103,12 @@ Public Class frmMain
             pb1.Value = CInt(i1)
             Get_PSP(i1, tscbo1)
         Next
-        ' The Find and List commands are enabled only after at least one drive passes Get_PSP.
+        ' The Find and List commands are enabled only after at least one drive passes Get_PSP, and
+        ' a scan that finds none turns them off again.
         If tscbo1.Items.Count < 1 Then
             MsgBox("Al Parecer No Hay Nungún PSP Conectado, Conecta Uno", MsgBoxStyle.Critical)
+            tsbfind.Enabled = False
+            tsget.Enabled = False
         Else
             tsbfind.Enabled = True
             tsget.Enabled = True
@@ -188,9 +191,9 @@ Public Class frmMain
                 Return
             End If
             Try
-                ' Written as ASCII, so characters outside ASCII in names or paths are saved as
-                ' "?".
-                My.Computer.FileSystem.WriteAllText(file, LDrP, False, System.Text.Encoding.ASCII)
+                ' Written as UTF-8 without a byte order mark, as From_PLM reads it, so accented
+                ' letters and ñ in names and paths are kept.
+                My.Computer.FileSystem.WriteAllText(file, LDrP, False, New System.Text.UTF8Encoding(False))
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "ZENTEVEL 2011")
             End Try
@@ -340,9 +343,10 @@ Public Class frmMain
         Try
 
             ' Runs on the worker thread and hands its result through searchResults. If GetFiles
-            ' fails, searchResults keeps whatever an earlier search left there.
+            ' fails, searchResults is emptied, so no earlier search is listed as this one.
             Me.searchResults = My.Computer.FileSystem.GetFiles(ruta, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.*")
         Catch ex As Exception
+            Me.searchResults = Nothing
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Play List M")
         End Try
     End Sub
@@ -384,11 +388,12 @@ Public Class frmMain
     End Sub
     Public ruta As String
     Private Sub tsget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsget.Click, tsbfind.Click
+        ' A search still running lists its files when it ends; RunWorkerAsync would throw.
+        If BckGW1.IsBusy Then Exit Sub
         ' The combo holds "E:\", so this gives "E:\MUSIC". The drive is checked again because it
         ' may have been unplugged since the scan.
         ruta = tscbo1.SelectedItem.ToString + "MUSIC"
         If My.Computer.FileSystem.DirectoryExists(ruta) Then
-            ' RunWorkerAsync throws InvalidOperationException if the worker is still busy.
             BckGW1.RunWorkerAsync()
         Else
             MsgBox("Se Ha Perdido La Conexion Con La PSP" + vbCrLf + "Vuelve A Conectarlo", MsgBoxStyle.Critical, "ZENTEVEL 2011")

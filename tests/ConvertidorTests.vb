@@ -128,10 +128,18 @@ Public Class ConvertidorTests
         Ctl("ComboBox2", encoder).SelectedIndex = 0
         Ctl("ComboBox3", encoder).SelectedIndex = 0
         Ctl("chkBorrar", encoder).Checked = True
-        Responder("Salida|OK", "OK")
+        ' Las etiquetas se escriben en el hilo de la ventana, no en el del trabajador.
+        Dim hilos As New List(Of Integer)
+        AddHandler CType(Ctl("lbltt", encoder), Label).TextChanged, Sub() hilos.Add(Threading.Thread.CurrentThread.ManagedThreadId)
+        Responder("Salida|OK", "OK", "OK")
         Ctl("TSCAMP3", encoder).PerformClick()
-        Esperar(Function() Mensajes.Count = 2)
-        Assert.Equal("Terminado", Mensajes(1))
+        ' Buscar una carpeta mientras se convierte se rechaza con el aviso, y el lote sigue.
+        Ctl("tsmicarpeta", encoder).PerformClick()
+        Esperar(Function() Mensajes.Count = 3)
+        Assert.Equal("Se Esta Relizando Una Conversion, Espera Un Momento", Mensajes(1))
+        Assert.Equal("Terminado", Mensajes(2))
+        Assert.NotEmpty(hilos)
+        Assert.All(hilos, Sub(h) Assert.Equal(Threading.Thread.CurrentThread.ManagedThreadId, h))
         Dim salidas() As String = Directory.GetFiles(Carpeta).Where(Function(a) a.Contains("/Salida\")).OrderBy(Function(a) a).ToArray()
         Assert.Equal({"dos.mp3", "uno.mp3"}, salidas.Select(Function(a) a.Split("\"c).Last().ToLower()))
         Assert.All(salidas, Sub(a) Assert.Equal("mp3,22050,1,96000", Audio(a)))
@@ -148,13 +156,17 @@ Public Class ConvertidorTests
         Directory.CreateDirectory("audio")
         Wav("audio/E:\MUSIC\uno.wav")
         Wav("audio/E:\MUSIC\dos.wav")
-        Responder(Carpeta + "/audio|OK")
-        Ctl("tsmicarpeta", encoder).PerformClick()
-        Esperar(Function() Ctl("lvA", encoder).Items.Count = 2)
-        Ctl("TextBox1", encoder).Text = "Salida"
-        Ctl("lvA", encoder).Items(0).Selected = True
-        Ctl("ToolStripButton1", encoder).PerformClick()
-        Esperar(Function() Not Ctl("BGW1", encoder).IsBusy)
+        ' Colecta la carpeta "audio" y convierte su primer archivo a la carpeta de salida "Salida".
+        Dim convertirPrimero = Sub()
+                                   Responder(Carpeta + "/audio|OK")
+                                   Ctl("tsmicarpeta", encoder).PerformClick()
+                                   Esperar(Function() Ctl("lvA", encoder).Items.Count = 2)
+                                   Ctl("TextBox1", encoder).Text = "Salida"
+                                   Ctl("lvA", encoder).Items(0).Selected = True
+                                   Ctl("ToolStripButton1", encoder).PerformClick()
+                                   Esperar(Function() Not Ctl("BGW1", encoder).IsBusy)
+                               End Sub
+        convertirPrimero()
         Assert.Equal("mp3,44100,2,128000", Audio("Salida\dos.mp3"))
         Ctl("TextBox1", encoder).Text = ""
         Ctl("lvA", encoder).Items(0).Selected = False
@@ -164,6 +176,15 @@ Public Class ConvertidorTests
         Esperar(Function() Mensajes.Count = 2)
         Assert.Equal("Terminado", Mensajes(1))
         Assert.Equal("mp3,44100,2,128000", Audio("elegido.mp3"))
+        ' Tras un lote terminado, una conversión suelta avanza la barra general sin salirse de ella.
+        convertirPrimero()
+        Assert.Equal(1, Ctl("ProgressBar1", encoder).Value)
+        ' Y un lote después de ella empieza por el primer archivo y los convierte todos (del segundo en
+        ' adelante, con la extensión ".MP3").
+        Responder("OK")
+        Ctl("TSCAMP3", encoder).PerformClick()
+        Esperar(Function() Mensajes.Count = 1)
+        Assert.Equal("mp3,44100,2,128000", Audio("Salida\uno.MP3"))
     End Sub
 
     <Fact>

@@ -127,16 +127,16 @@ Public Class ListaTests
 
     <Fact>
     Sub GuardarPlmYAbrirloDeNuevo()
-        Filas("ListView2", "E:\MUSIC\uno.mp3", "ms0:/MUSIC/Dos.mp3")
+        Filas("ListView2", "E:\MUSIC\Año.mp3", "ms0:/MUSIC/Dos.mp3")
         Responder(Carpeta + "/E:\lista.plm|Save")
         Ctl("tsbplm").PerformClick()
         Dim texto() As String = File.ReadAllLines("E:\lista.plm")
         Assert.StartsWith("--Generado Con  Play List M 2.1 El ", texto(0))
-        Assert.Equal({"function playlistR()", "plnow =", "{", "{ nombre = ""uno"", ubicacion = ""ms0:/MUSIC/uno.mp3"" },", "{ nombre = ""dos"", ubicacion = ""ms0:/MUSIC/Dos.mp3"" }", "}", "return plnow", "end"}, texto.Skip(1))
+        Assert.Equal({"function playlistR()", "plnow =", "{", "{ nombre = ""año"", ubicacion = ""ms0:/MUSIC/Año.mp3"" },", "{ nombre = ""dos"", ubicacion = ""ms0:/MUSIC/Dos.mp3"" }", "}", "return plnow", "end"}, texto.Skip(1))
         Ctl("ToolStripButton3").PerformClick()
         Llamar(Vista, "From_PLM", "E:\lista.plm")
-        Assert.Equal("E:\MUSIC\uno.mp3,E:\MUSIC\Dos.mp3", Textos("ListView2"))
-        Assert.Equal("uno,Dos", Textos("ListView2", 1))
+        Assert.Equal("E:\MUSIC\Año.mp3,E:\MUSIC\Dos.mp3", Textos("ListView2"))
+        Assert.Equal("Año,Dos", Textos("ListView2", 1))
         Assert.True(Guardables())
     End Sub
 

@@ -16,6 +16,11 @@ Public Class PSPTests
         Assert.Equal(1, Ctl("tscbo1").Items.Count)
         Assert.Equal("E:\", Ctl("tscbo1").SelectedItem)
         Assert.True(Ctl("tsget").Enabled And Ctl("tsbfind").Enabled)
+        ' Si el PSP ya no está al buscar de nuevo, Listar se apaga: sin unidad no hay qué listar.
+        Directory.Delete("E:\PSP")
+        Responder("OK")
+        Ctl("tsfind").PerformClick()
+        Assert.False(Ctl("tsget").Enabled Or Ctl("tsbfind").Enabled)
     End Sub
 
     <Fact>
@@ -23,6 +28,8 @@ Public Class PSPTests
         Dim archivos() As String = PSP()
         Ctl("tsfind").PerformClick()
         Ctl("tsget").PerformClick()
+        ' Un segundo clic mientras aún se busca no lanza otra búsqueda.
+        Ctl("tsbfind").PerformClick()
         Esperar(Function() Ctl("ListView1").Items.Count = 3)
         Assert.Equal(archivos.OrderBy(Function(a) a), Textos("ListView1").Split(","c).OrderBy(Function(a) a))
         Assert.Equal("Agregado 3 De 3", Ctl("tslbl2").Text)
