@@ -213,10 +213,17 @@ Public Class aEncoder
         frmMain.Visible = True
     End Sub
 
+    ''' <summary>
+    ''' True while BGW1 runs a job, after asking the user to wait. BGW1 runs one job at a time.
+    ''' </summary>
+    Private Function Ocupado() As Boolean
+        Ocupado = BGW1.IsBusy
+        If Ocupado Then MsgBox("Se Esta Relizando Una Conversion, Espera Un Momento", vbExclamation, "Play List M 2.1")
+    End Function
+
     Private Sub aEncoder_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is refused during a run because the worker still writes to this form's controls.
-        If BGW1.IsBusy Then
-            MsgBox("Se Esta Relizando Una Conversion, Espera Un Momento", vbExclamation, "Play List M 2.1")
+        If Ocupado() Then
             e.Cancel = True
         Else
             frmMain.Show()
@@ -379,7 +386,7 @@ Public Class aEncoder
     ' __________________________________________________________________________________________
     Private Sub TSCAMP3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSCAMP3.Click
         Dim ter1 As String
-        If BGW1.IsBusy Then MsgBox("Se Esta Relizando Una Conversion, Espera Un Momento", vbExclamation, "Play List M 2.1") : Exit Sub
+        If Ocupado() Then Exit Sub
         Dim nb As New FolderBrowserDialog
         nb.Description = "Selecciona Una Carpeta Para Guardar Los Archivos"
         If lvA.Items.Count = 0 Then
@@ -413,7 +420,7 @@ Public Class aEncoder
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Dim selitem As ListViewItem
-        If BGW1.IsBusy Then MsgBox("Se Esta Relizando Una Conversion, Espera Un Momento", vbExclamation, "Play List M 2.1") : Exit Sub
+        If Ocupado() Then Exit Sub
         If lvA.SelectedItems.Count > 0 Then
             selitem = lvA.SelectedItems(0)
         Else
@@ -441,7 +448,7 @@ Public Class aEncoder
     End Sub
     Private Sub tsmicarpeta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmicarpeta.Click
         ' BGW1 runs one job at a time, and busca must not change while it runs.
-        If BGW1.IsBusy Then MsgBox("Se Esta Relizando Una Conversion, Espera Un Momento", vbExclamation, "Play List M 2.1") : Exit Sub
+        If Ocupado() Then Exit Sub
         Dim nb As New FolderBrowserDialog
         nb.Description = "Selecciona Una Carpeta Con Archivos De Audio. (wma,aac,ogg,wav,etc)"
         nb.RootFolder = System.Environment.SpecialFolder.Desktop
