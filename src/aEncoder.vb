@@ -6,15 +6,10 @@ Public Class aEncoder
     ''' negative length and throw.
     ''' </summary>
     Private Function Quitar_disco(ByVal texto As String, Optional ByVal IsMS As Boolean = False) As String ' Esta Es De MP3 Fix 
-        Dim lcar, ncar As String
         If IsMS = False Then
-            lcar = Len(texto)
-            ncar = Microsoft.VisualBasic.Right(texto, lcar - 2)
-            Return ncar
+            Return Microsoft.VisualBasic.Right(texto, Len(texto) - 2)
         Else
-            lcar = Len(texto)
-            ncar = Microsoft.VisualBasic.Right(texto, lcar - 4)
-            Return ncar
+            Return Microsoft.VisualBasic.Right(texto, Len(texto) - 4)
         End If
     End Function
     ''' <summary>
@@ -22,27 +17,20 @@ Public Class aEncoder
     ''' "a.flac" gives "a".
     ''' </summary>
     Private Function Nombre_Archivo(ByVal texto As String) As String
-        Dim Lat2, lcar As String
         Dim Coleccion() As String
         Coleccion = Split(texto, "\")
-        lcar = Len(Coleccion(UBound(Coleccion)))
-        Lat2 = Microsoft.VisualBasic.Left(Coleccion(UBound(Coleccion)), lcar - Len(IO.Path.GetExtension(Coleccion(UBound(Coleccion)))))
-        Return Lat2
+        Return Microsoft.VisualBasic.Left(Coleccion(UBound(Coleccion)), Len(Coleccion(UBound(Coleccion))) - Len(IO.Path.GetExtension(Coleccion(UBound(Coleccion)))))
     End Function
     ''' <summary>
     ''' The same rule as Nombre_Archivo, but with "/" as the separator.
     ''' </summary>
     Private Function Nombre_ArchivoMS(ByVal texto As String) As String
-        Dim Lat2, lcar As String
         Dim Coleccion() As String
         Coleccion = Split(texto, "/")
-        lcar = Len(Coleccion(UBound(Coleccion)))
-        Lat2 = Microsoft.VisualBasic.Left(Coleccion(UBound(Coleccion)), lcar - 4)
-        Return Lat2
+        Return Microsoft.VisualBasic.Left(Coleccion(UBound(Coleccion)), Len(Coleccion(UBound(Coleccion))) - 4)
     End Function
     Private Function SeparadorEx(ByVal Texto As String) As String
-        Dim StrP As String : StrP = Texto.Replace("/"c, "\"c)
-        Return StrP
+        Return Texto.Replace("/"c, "\"c)
     End Function
     Private Sub From_PLM(ByVal Archivo As String)
         Dim Ext1, AFile As String
@@ -385,7 +373,6 @@ Public Class aEncoder
     End Sub
     ' __________________________________________________________________________________________
     Private Sub TSCAMP3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSCAMP3.Click
-        Dim ter1 As String
         If Ocupado() Then Exit Sub
         Dim nb As New FolderBrowserDialog
         nb.Description = "Selecciona Una Carpeta Para Guardar Los Archivos"
@@ -413,8 +400,7 @@ Public Class aEncoder
         current = 0
         ' Only the first item is started here. Each following item is started from
         ' RunWorkerCompleted.
-        ter1 = "-y -i " + Chr(34) + lvA.Items(0).Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + oDir + Nombre_Archivo(lvA.Items(0).Text) + ".mp3" + Chr(34)
-        AParametros = ter1
+        AParametros = "-y -i " + Chr(34) + lvA.Items(0).Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + oDir + Nombre_Archivo(lvA.Items(0).Text) + ".mp3" + Chr(34)
         BGW1.RunWorkerAsync()
         nb.Dispose()
     End Sub

@@ -100,7 +100,7 @@ Public Class frmMain
         pb1.Maximum = 27
         pb1.Visible = True
         For i1 As Byte = 1 To 27 Step 1
-            pb1.Value = CInt(i1)
+            pb1.Value = i1
             Get_PSP(i1, tscbo1)
         Next
         ' The Find and List commands are enabled only after at least one drive passes Get_PSP, and
@@ -207,10 +207,8 @@ Public Class frmMain
     ''' </summary>
     Private Function Nombre_ArchivoMS(ByVal texto As String) As String
 
-        Dim tl As String
         Dim texs() As String = Split(texto, "/")
-        tl = Len(texs(UBound(texs)))
-        Return Strings.Left(texs(UBound(texs)), tl - 4)
+        Return Strings.Left(texs(UBound(texs)), Len(texs(UBound(texs))) - 4)
     End Function
     ''' <summary>
     ''' Returns the last "\" segment minus its last 4 characters: "E:\MUSIC\song.mp3" gives "song".
@@ -218,24 +216,17 @@ Public Class frmMain
     ''' </summary>
     Private Function Nombre_Archivo(ByVal texto As String) As String
 
-        Dim tl As String
         Dim texs() As String = Split(texto, "\")
-        tl = Len(texs(UBound(texs)))
-        Return Strings.Left(texs(UBound(texs)), tl - 4)
+        Return Strings.Left(texs(UBound(texs)), Len(texs(UBound(texs))) - 4)
     End Function
     Private Function Separador(ByVal TextoS As String) As String
-        Dim stroutput As String
-
-        stroutput = TextoS.Replace("\"c, "/"c)
-        Return stroutput
+        Return TextoS.Replace("\"c, "/"c)
 
 
     End Function
 
     Private Function SeparadorEx(ByVal Texto As String) As String
-        Dim stroutput As String
-        stroutput = Texto.Replace("/"c, "\"c)
-        Return stroutput
+        Return Texto.Replace("/"c, "\"c)
     End Function
     ''' <summary>
     ''' Strips a drive prefix: 2 characters by default ("E:\MUSIC\a.mp3" gives "\MUSIC\a.mp3"), or 4
@@ -243,16 +234,10 @@ Public Class frmMain
     ''' the length negative, and Strings.Right throws.
     ''' </summary>
     Private Function Quitar_disco(ByVal texto As String, Optional ByVal IsMS As Boolean = False) As String
-        Dim tl As String
-        Dim altx As String
         If IsMS = False Then
-            tl = Len(texto)
-            altx = Strings.Right(texto, tl - 2)
-            Return altx
+            Return Strings.Right(texto, Len(texto) - 2)
         Else
-            tl = Len(texto)
-            altx = Strings.Right(texto, tl - 4)
-            Return altx
+            Return Strings.Right(texto, Len(texto) - 4)
         End If
     End Function
 
