@@ -33,9 +33,9 @@ Public Class aEncoder
         Return Texto.Replace("/"c, "\"c)
     End Function
     Private Sub From_PLM(ByVal Archivo As String)
-        Dim Ext1, AFile As String
-        Dim Lat2() As String
-        Dim book As ListViewItem
+        Dim Prefijo, AFile As String
+        Dim Partes() As String
+        Dim item As ListViewItem
         Using reader As New System.IO.StreamReader(Archivo, System.Text.Encoding.UTF8)
             Dim sData As String = reader.ReadToEnd()
             Dim Coleccion() As String
@@ -43,14 +43,14 @@ Public Class aEncoder
             ' is taken as a path.
             Coleccion = Split(sData, Chr(34))                                                                               ' Divide En MS0
             For x As Integer = 0 To UBound(Coleccion)
-                Ext1 = UCase(Microsoft.VisualBasic.Left(Coleccion(x), 3)).Trim
-                If (Ext1 = "MS0") Then
-                    Lat2 = Split(Coleccion(x), Chr(34))                                                                      ' divide el Restante
+                Prefijo = UCase(Microsoft.VisualBasic.Left(Coleccion(x), 3)).Trim
+                If (Prefijo = "MS0") Then
+                    Partes = Split(Coleccion(x), Chr(34))                                                                    ' divide el Restante
                     ' The "ms0:" prefix is replaced by the drive of the playlist file itself.
                     ' "D:\x.plm" with "ms0:/MUSIC/a.mp3" gives "D:\MUSIC\a.mp3".
-                    AFile = Microsoft.VisualBasic.Left(Archivo, 2) + Quitar_disco(Lat2(0), True)                             ' Agrega La Unidad La letra Del Disco Duro Al Archivo
-                    book = lvA.Items.Add(SeparadorEx(AFile.Trim), 0)
-                    book.SubItems.AddRange(New String() {"Falta Convertir"})                          ' Agrega A La Listbox
+                    AFile = Microsoft.VisualBasic.Left(Archivo, 2) + Quitar_disco(Partes(0), True)                           ' Agrega La Unidad La letra Del Disco Duro Al Archivo
+                    item = lvA.Items.Add(SeparadorEx(AFile.Trim), 0)
+                    item.SubItems.AddRange(New String() {"Falta Convertir"})                          ' Agrega A La Listbox
                 End If
             Next
         End Using
@@ -65,7 +65,7 @@ Public Class aEncoder
         End Try
     End Sub
     Private Sub ReadFix(ByVal Archivo As String)                                                                            ' Lee
-        Dim book As ListViewItem
+        Dim item As ListViewItem
         Using reader As New System.IO.StreamReader(Archivo, System.Text.Encoding.Default)
             Dim stext As String
             While reader.Peek <> -1                                                                                   ' Aun Hay Archivo
@@ -73,8 +73,8 @@ Public Class aEncoder
                 ' StartsWith is case sensitive here, so only lines beginning with lowercase "ms0" are
                 ' loaded.
                 If stext.Length <> 0 And stext.StartsWith(LCase("ms0")) Then
-                    book = lvA.Items.Add(Microsoft.VisualBasic.Left(Archivo, 2) + Quitar_disco(SeparadorEx(stext), True), 0)
-                    book.SubItems.AddRange(New String() {"Falta Convertir"})                          ' Agrega A La Listbox
+                    item = lvA.Items.Add(Microsoft.VisualBasic.Left(Archivo, 2) + Quitar_disco(SeparadorEx(stext), True), 0)
+                    item.SubItems.AddRange(New String() {"Falta Convertir"})                          ' Agrega A La Listbox
                 End If
             End While
         End Using
@@ -255,9 +255,9 @@ Public Class aEncoder
         ' the same files from loading twice.
         If Not (pendientes.Count = 0) Then          ' Carga Los Archvios Pendientes
             For x As Integer = 1 To pendientes.Count
-                Dim book As ListViewItem
-                book = lvA.Items.Add(pendientes(x), 0)
-                book.SubItems.AddRange(New String() {"Falta Convertir"})           ' Agrega A La Listbox
+                Dim item As ListViewItem
+                item = lvA.Items.Add(pendientes(x), 0)
+                item.SubItems.AddRange(New String() {"Falta Convertir"})           ' Agrega A La Listbox
             Next
             pendientes.Clear()
             faltan = False                                                        ' ya los carga neva false su estado
@@ -347,9 +347,9 @@ Public Class aEncoder
             ' current - 1 at the one just finished. For example, with 3 items, after the first run
             ' current is 1, item 0 is marked "Listo" and this builds the arguments for item 1.
             AParametros = "-y -i " + Chr(34) + lvA.Items(current).Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + oDir + Nombre_Archivo(lvA.Items(current).Text) + ".MP3" + Chr(34)
-            Dim book As ListViewItem                                                                         ' Actualiza El Estado
-            book = lvA.Items(current - 1)
-            If book.SubItems.Count > 1 Then book.SubItems(1).Text = "Listo" Else book.SubItems.Add("Listo")
+            Dim item As ListViewItem                                                                         ' Actualiza El Estado
+            item = lvA.Items(current - 1)
+            If item.SubItems.Count > 1 Then item.SubItems(1).Text = "Listo" Else item.SubItems.Add("Listo")
             busca = False
             BGW1.RunWorkerAsync()
         End If

@@ -41,18 +41,18 @@ Public Class frmMain
             Dim datos As String
             datos = SR.ReadToEnd()
             Dim extraer() As String = Split(datos, """")
-            Dim bandera As String
+            Dim prefijo As String
             Dim arch As String
             Dim item As ListViewItem
             For i As Integer = 0 To UBound(extraer)
-                bandera = Microsoft.VisualBasic.UCase(Microsoft.VisualBasic.Strings.Left(extraer(i), 3)).Trim
-                If bandera = "MS0" Then
-                    Dim item1() As String
-                    ' The pieces have no quotes left in them, so item1(0) is the whole piece.
-                    item1 = Microsoft.VisualBasic.Strings.Split(extraer(i), """")
+                prefijo = Microsoft.VisualBasic.UCase(Microsoft.VisualBasic.Strings.Left(extraer(i), 3)).Trim
+                If prefijo = "MS0" Then
+                    Dim partes() As String
+                    ' The pieces have no quotes left in them, so partes(0) is the whole piece.
+                    partes = Microsoft.VisualBasic.Strings.Split(extraer(i), """")
                     ' Swaps "ms0:" for the drive of the playlist file. For "E:\list.plm",
                     ' "ms0:/MUSIC/a.mp3" becomes "E:\MUSIC\a.mp3".
-                    arch = Microsoft.VisualBasic.Strings.Left(Archivo, 2) + Quitar_disco(item1(0), True)
+                    arch = Microsoft.VisualBasic.Strings.Left(Archivo, 2) + Quitar_disco(partes(0), True)
                     item = Me.ListView2.Items.Add(SeparadorEx(arch.Trim()), 0)
                     item.SubItems.AddRange(New String() {Nombre_Archivo(item.Text)})
                     ListView2.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
@@ -154,7 +154,7 @@ Public Class frmMain
         Dim i As Integer
         ' PLM is a small script: a function playlistR that returns the table plnow, with one {
         ' nombre, ubicacion } entry per row. The header line holds the current date and time.
-        Dim LDrP As String = "--Generado Con  Play List M 2.1 El " & Now & vbCrLf + "function playlistR()" + vbCrLf + "plnow =" + vbCrLf + "{"
+        Dim Lista_PLM As String = "--Generado Con  Play List M 2.1 El " & Now & vbCrLf + "function playlistR()" + vbCrLf + "plnow =" + vbCrLf + "{"
 
         For i = 0 To Me.ListView2.Items.Count - 1 Step 1
             item = Me.ListView2.Items(i)
@@ -164,20 +164,20 @@ Public Class frmMain
             If item.Text.StartsWith("ms0") Then
                 ' The last entry has no trailing comma, so the table inside plnow closes cleanly.
                 If i = Me.ListView2.Items.Count - 1 Then
-                    LDrP = LDrP + vbCrLf + "{ nombre = " + Chr(34) + Microsoft.VisualBasic.LCase(item.SubItems(1).Text) + Chr(34) + ", ubicacion = " + Chr(34) + "ms" + Quitar_disco(Separador(item.SubItems(0).Text)) + Chr(34) + " }"
+                    Lista_PLM = Lista_PLM + vbCrLf + "{ nombre = " + Chr(34) + Microsoft.VisualBasic.LCase(item.SubItems(1).Text) + Chr(34) + ", ubicacion = " + Chr(34) + "ms" + Quitar_disco(Separador(item.SubItems(0).Text)) + Chr(34) + " }"
                 Else
-                    LDrP = LDrP + vbCrLf + "{ nombre = " + Chr(34) + Microsoft.VisualBasic.LCase(item.SubItems(1).Text) + Chr(34) + ", ubicacion = " + Chr(34) + "ms" + Quitar_disco(Separador(item.SubItems(0).Text)) + Chr(34) + " },"
+                    Lista_PLM = Lista_PLM + vbCrLf + "{ nombre = " + Chr(34) + Microsoft.VisualBasic.LCase(item.SubItems(1).Text) + Chr(34) + ", ubicacion = " + Chr(34) + "ms" + Quitar_disco(Separador(item.SubItems(0).Text)) + Chr(34) + " },"
                 End If
             Else
                 If i = Me.ListView2.Items.Count - 1 Then
-                    LDrP = LDrP + vbCrLf + "{ nombre = " + Chr(34) + Microsoft.VisualBasic.LCase(item.SubItems(1).Text) + Chr(34) + ", ubicacion = " + Chr(34) + "ms0:" + Quitar_disco(Separador(item.SubItems(0).Text)) + Chr(34) + " }"
+                    Lista_PLM = Lista_PLM + vbCrLf + "{ nombre = " + Chr(34) + Microsoft.VisualBasic.LCase(item.SubItems(1).Text) + Chr(34) + ", ubicacion = " + Chr(34) + "ms0:" + Quitar_disco(Separador(item.SubItems(0).Text)) + Chr(34) + " }"
                 Else
-                    LDrP = LDrP + vbCrLf + "{ nombre = " + Chr(34) + Microsoft.VisualBasic.LCase(item.SubItems(1).Text) + Chr(34) + ", ubicacion = " + Chr(34) + "ms0:" + Quitar_disco(Separador(item.SubItems(0).Text)) + Chr(34) + " },"
+                    Lista_PLM = Lista_PLM + vbCrLf + "{ nombre = " + Chr(34) + Microsoft.VisualBasic.LCase(item.SubItems(1).Text) + Chr(34) + ", ubicacion = " + Chr(34) + "ms0:" + Quitar_disco(Separador(item.SubItems(0).Text)) + Chr(34) + " },"
                 End If
 
             End If
         Next
-        LDrP = LDrP + vbCrLf + "}" + vbCrLf + "return plnow" + vbCrLf + "end"
+        Lista_PLM = Lista_PLM + vbCrLf + "}" + vbCrLf + "return plnow" + vbCrLf + "end"
 
         With save
 
@@ -193,7 +193,7 @@ Public Class frmMain
             Try
                 ' Written as UTF-8 without a byte order mark, as From_PLM reads it, so accented
                 ' letters and ñ in names and paths are kept.
-                My.Computer.FileSystem.WriteAllText(file, LDrP, False, New System.Text.UTF8Encoding(False))
+                My.Computer.FileSystem.WriteAllText(file, Lista_PLM, False, New System.Text.UTF8Encoding(False))
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "ZENTEVEL 2011")
             End Try
