@@ -298,7 +298,7 @@ Public Class frmMain
             Select Case Extension
                 Case ".MP3"
                     sender.Items.Add(itemType)
-                    itemType.SubItems.AddRange(New [String]() {Nombre_Archivo(itemType.Text)})
+                    itemType.SubItems.AddRange(New String() {Nombre_Archivo(itemType.Text)})
                     ListView2.AutoResizeColumn(0, ColumnHeaderAutoResizeStyle.ColumnContent)
                     ListView2.AutoResizeColumn(1, ColumnHeaderAutoResizeStyle.ColumnContent)
             End Select
@@ -588,7 +588,7 @@ Public Class frmMain
                 Dim nuevo As System.Windows.Forms.ListViewItem
                 nuevo = item.Clone()
                 ListView2.Items.Add(nuevo)
-                nuevo.SubItems.AddRange(New [String]() {Nombre_Archivo(nuevo.Text)})
+                nuevo.SubItems.AddRange(New String() {Nombre_Archivo(nuevo.Text)})
                 ListView2.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
                 tsm3u8g.Enabled = True
                 tsplmg.Enabled = True
