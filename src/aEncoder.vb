@@ -303,6 +303,13 @@ Public Class aEncoder
     ''' </summary>
     Dim AFfmpeg As New System.Diagnostics.Process
     Dim AParametros As String
+    ''' <summary>
+    ''' ffmpeg's arguments that turn Entrada into the MP3 file Salida with the bitrate, frequency and
+    ''' channels chosen in the three combo boxes.
+    ''' </summary>
+    Private Function Armar_Parametros(ByVal Entrada As String, ByVal Salida As String) As String
+        Return "-y -i " + Chr(34) + Entrada + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + Salida + Chr(34)
+    End Function
     Dim oDir As String ' Carpeta De Archvios Convertidos Modo Batch
     Private Sub BGW1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BGW1.RunWorkerCompleted
         ' Each finished conversion advances current and the overall bar. ProgressBar1.Maximum was
@@ -346,7 +353,7 @@ Public Class aEncoder
             ' current has already been increased, so it now points at the next item to convert and
             ' current - 1 at the one just finished. For example, with 3 items, after the first run
             ' current is 1, item 0 is marked "Listo" and this builds the arguments for item 1.
-            AParametros = "-y -i " + Chr(34) + lvA.Items(current).Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + oDir + Nombre_Archivo(lvA.Items(current).Text) + ".MP3" + Chr(34)
+            AParametros = Armar_Parametros(lvA.Items(current).Text, oDir + Nombre_Archivo(lvA.Items(current).Text) + ".MP3")
             Dim item As ListViewItem                                                                         ' Actualiza El Estado
             item = lvA.Items(current - 1)
             If item.SubItems.Count > 1 Then item.SubItems(1).Text = "Listo" Else item.SubItems.Add("Listo")
@@ -400,7 +407,7 @@ Public Class aEncoder
         current = 0
         ' Only the first item is started here. Each following item is started from
         ' RunWorkerCompleted.
-        AParametros = "-y -i " + Chr(34) + lvA.Items(0).Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + oDir + Nombre_Archivo(lvA.Items(0).Text) + ".mp3" + Chr(34)
+        AParametros = Armar_Parametros(lvA.Items(0).Text, oDir + Nombre_Archivo(lvA.Items(0).Text) + ".mp3")
         BGW1.RunWorkerAsync()
         nb.Dispose()
     End Sub
@@ -417,7 +424,7 @@ Public Class aEncoder
         ' here too.
         ProgressBar1.Maximum = lvA.Items.Count
         If TextBox1.Text.Length <> 0 Then
-            AParametros = "-y -i " + Chr(34) + selitem.Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + TextBox1.Text + "\" + Nombre_Archivo(selitem.Text) + ".mp3" + Chr(34)
+            AParametros = Armar_Parametros(selitem.Text, TextBox1.Text + "\" + Nombre_Archivo(selitem.Text) + ".mp3")
             busca = False
             BGW1.RunWorkerAsync()
         Else
@@ -426,7 +433,7 @@ Public Class aEncoder
                 .FileName = ""
                 .ShowDialog()
             End With
-            AParametros = "-y -i " + Chr(34) + selitem.Text + Chr(34) + " -vn -acodec libmp3lame    -ab " + ComboBox1.Text + "k -ar " + ComboBox2.Text + " -ac " + ComboBox3.Text + " " + Chr(34) + SFD1.FileName + Chr(34)
+            AParametros = Armar_Parametros(selitem.Text, SFD1.FileName)
             busca = False
             BGW1.RunWorkerAsync()
         End If
