@@ -19,7 +19,8 @@ Public Class aEncoder
     Private Function Nombre_Archivo(ByVal texto As String) As String
         Dim Coleccion() As String
         Coleccion = Split(texto, "\")
-        Return Microsoft.VisualBasic.Left(Coleccion(UBound(Coleccion)), Len(Coleccion(UBound(Coleccion))) - Len(IO.Path.GetExtension(Coleccion(UBound(Coleccion)))))
+        Dim Nombre As String = Coleccion(UBound(Coleccion))
+        Return Microsoft.VisualBasic.Left(Nombre, Len(Nombre) - Len(IO.Path.GetExtension(Nombre)))
     End Function
     ''' <summary>
     ''' The same rule as Nombre_Archivo, but with "/" as the separator.
